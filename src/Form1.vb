@@ -24,8 +24,10 @@ Public Class Form1
 
             Dim GTela As Graphics = Graphics.FromImage(tela)
             GTela.CopyFromScreen(.X, .Y, 0, 0, .Size, CopyPixelOperation.SourceCopy)
+            GTela.Dispose()
         End With
 
+        If picTela.Image IsNot Nothing Then picTela.Image.Dispose()
         picTela.Image = tela
         Opacity = 100
 
@@ -60,6 +62,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnLimpar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLimpar.Click
+        picTela.Image.Dispose()
         picTela.Image = Nothing
         btnSalvar.Enabled = False
         btnLimpar.Enabled = False
