@@ -42,7 +42,6 @@ Public Class Form1
     End Sub
 
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
-        Dim canvas As New SaveFileDialog
 
         SaveFileDialog1.Title = "Salvar tela"
         ' The name runs hour, minute, day, month, year.
