@@ -2,7 +2,7 @@ Imports System.Drawing.Imaging
 
 Public Class Form1
 
-    Dim timp As Date
+    Dim horaCaptura As Date
     Private Sub btnCapturar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCapturar.Click
 
 
@@ -15,7 +15,7 @@ Public Class Form1
 
         ShowInTaskbar = False
         ' Capture time, reused later for the default file name.
-        timp = Now
+        horaCaptura = Now
 
 
         Dim tela As Bitmap
@@ -45,7 +45,7 @@ Public Class Form1
 
         SaveFileDialog1.Title = "Salvar tela"
         ' The name runs hour, minute, day, month, year.
-        SaveFileDialog1.FileName = "tela_" & timp.ToString("HH-mm-dd-MM-yyyy") & ".jpg"
+        SaveFileDialog1.FileName = "tela_" & horaCaptura.ToString("HH-mm-dd-MM-yyyy") & ".jpg"
         SaveFileDialog1.Filter = "JPEG File|*.jpg"
 
         Try
