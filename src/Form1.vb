@@ -42,7 +42,6 @@ Public Class Form1
     End Sub
 
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
-
         SaveFileDialog1.Title = "Salvar tela"
         ' The name runs hour, minute, day, month, year.
         SaveFileDialog1.FileName = "tela_" & horaCaptura.ToString("HH-mm-dd-MM-yyyy") & ".jpg"
